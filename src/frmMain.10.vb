@@ -16,7 +16,7 @@ Partial Public Class frmMain
             Next
         Next
         'Attempt to move the selected layer to the extreme front (0)
-        If GhChart1.MoveLayer(CurIndex, CysazoChart.ghChart.ghMoveDirection.Extreme_Front) = True Then
+        If GhChart1.MoveLayer(CurIndex, CristalChart.ghChart.ghMoveDirection.Extreme_Front) = True Then
             'Reset the Visible array of Data Layers for reference later in the sample
             For I = 0 To UBound(m_DataLayerVisible)
                 m_DataLayerVisible(I) = False
@@ -150,7 +150,7 @@ Partial Public Class frmMain
             Next
         Next
         'Attempt to move the selected layer to the extreme back of the z-order
-        If GhChart1.MoveLayer(CurIndex, CysazoChart.ghChart.ghMoveDirection.Extreme_Back) = True Then
+        If GhChart1.MoveLayer(CurIndex, CristalChart.ghChart.ghMoveDirection.Extreme_Back) = True Then
             'Reset the Visible array of Data Layers for reference later in the sample
             For I = 0 To UBound(m_DataLayerVisible)
                 m_DataLayerVisible(I) = False
@@ -316,9 +316,9 @@ Partial Public Class frmMain
         End If
         ' A single data element has no percentage to show here. Only its value is displayed.
         lblPct.Text = "N/A"
-        ' CType to CysazoChart.Data exposes Value. It throws InvalidCastException if the slice is
+        ' CType to CristalChart.Data exposes Value. It throws InvalidCastException if the slice is
         ' of another type.
-        lblVal.Text = "$" & Format(CType(GhChart1.DataLayer(LyrIndex).DataSlice(SlcIndex), CysazoChart.Data).Value, "###,###,###.#0")
+        lblVal.Text = "$" & Format(CType(GhChart1.DataLayer(LyrIndex).DataSlice(SlcIndex), CristalChart.Data).Value, "###,###,###.#0")
     End Sub
 
     Private Sub GhChart1_ghDataMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs, ByVal LyrIndex As Integer, ByVal SlcIndex As Integer) Handles GhChart1.ghDataMouseLeave
