@@ -6,6 +6,24 @@ Partial Public Class frmMain
 
 #Region " Private Variables "
 
+    ''' <summary>
+    ''' A category and its products in name order. Choosing the category makes the products the
+    ''' chart's slices.
+    ''' </summary>
+    Private Structure Categories
+        Dim Name As String
+        Dim Products() As String
+    End Structure
+
+    ''' <summary>
+    ''' Where one employee's rows stand in the sales grid, so the grid can paint them in the colour
+    ''' of the employee's data layer.
+    ''' </summary>
+    Private Structure EmployeeRows
+        Dim FirstRow As Integer
+        Dim RowCount As Integer
+    End Structure
+
 #End Region
 
     Private Sub lstEmployee_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles lstEmployee.MeasureItem
