@@ -1,0 +1,104 @@
+Imports ghChart_Sample
+
+''' <summary>Jobs 1 to 3: the start, the employee list and the category box; FilterDataSet's cases.</summary>
+Public Class DataTests
+
+    <Fact>
+    Public Sub SubMainOpensTheWindowWithTheFirstCategoryAndEmployeeCharted()
+        Dim seen As frmMain = Nothing
+        Dim categories, employees As New List(Of String)
+        Dim rows As Integer
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   t.Stop()
+                                   seen = Application.OpenForms.OfType(Of frmMain)().Last()
+                                   For Each c As Object In seen.cboCategory.Items
+                                       categories.Add(CStr(c))
+                                   Next
+                                   For Each e As Object In seen.lstEmployee.Items
+                                       employees.Add(CStr(e))
+                                   Next
+                                   rows = CType(seen.dg.DataSource, DataSet).Tables("Northwind Sales").Rows.Count
+                                   seen.Close()
+                               End Sub
+            t.Start()
+            frmMain.Main()
+        End Using
+        Assert.Equal({"Beverages", "Condiments", "Confections", "Dairy Products", "Grains/Cereals", "Meat/Poultry", "Produce", "Seafood"}, categories)
+        Assert.Equal(9, employees.Count)
+        Assert.Equal("Steven Buchanan", employees(0))
+        Assert.Equal(0, seen.cboCategory.SelectedIndex)
+        Assert.Equal({0}, seen.lstEmployee.SelectedIndices.Cast(Of Integer)())
+        Assert.Equal(4, seen.GhChart1.NumberOfSlices)
+        Assert.Equal("Chai", seen.GhChart1.Slice(0).Label.Text)
+        Assert.True(seen.GhChart1.DataLayer(0).DataSlice(0).Visible)
+        Assert.False(seen.GhChart1.DataLayer(1).DataSlice(0).Visible)
+        Assert.True(rows > 0)
+    End Sub
+
+    Private Shared Function Sales(ByVal f As frmMain) As DataTable
+        Return CType(f.dg.DataSource, DataSet).Tables("Northwind Sales")
+    End Function
+
+    <Fact>
+    Public Sub SelectingEmployeesShowsTheirLayersAndListsTheirSales()
+        Dim f As frmMain = Open()
+        Click(f.lstEmployee, 0, 2)
+        Dim chart As CristalChart.ghChart = f.GhChart1
+        Assert.True(chart.DataLayer(2).DataSlice(0).Visible)
+        Assert.False(chart.DataLayer(1).DataSlice(0).Visible)
+        Dim rows As DataTable = Sales(f)
+        Assert.Equal({"Nancy Davolio", "Steven Buchanan"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).Distinct().OrderBy(Function(n) n))
+        For k As Integer = 0 To chart.NumberOfSlices - 1
+            Dim product As String = chart.Slice(k).Label.Text
+            Dim total As Double = rows.Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("Name")) = "Nancy Davolio" AndAlso CStr(r("Product")) = product).Sum(Function(r) CDbl(CStr(r("Sale Amount")).Replace("$", "")))
+            Assert.Equal(total, chart.DataLayer(2).DataSlice(k).Value, 6)
+        Next
+        Assert.Matches("^\$[0-9,]+\.[0-9]{2}$", CStr(rows.Rows(0)("Sale Amount")))
+
+        Click(f.lstEmployee)
+        Assert.False(chart.DataLayer(0).DataSlice(0).Visible)
+        Assert.False(chart.DataLayer(2).DataSlice(0).Visible)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingACategoryMakesItsProductsTheSlices()
+        Dim f As frmMain = Open()
+        f.cboCategory.SelectedItem = "Seafood"
+        Dim chart As CristalChart.ghChart = f.GhChart1
+        Dim products() As String = {"Carnarvon Tigers", "Ikura", "Inlagd Sill", "Konbu", "Nord-Ost Matjeshering"}
+        Assert.Equal(products, Enumerable.Range(0, chart.NumberOfSlices).Select(Function(k) chart.Slice(k).Label.Text))
+        Assert.All(Sales(f).Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal("Seafood", r("Category")))
+        Assert.Equal(chart.DataLayer(0).DataSlice(0).Color, chart.DataLayer(0).DataSlice(4).Color)
+        Assert.Equal(40, chart.Slice(4).BackOpacity)
+        Assert.True(chart.DataLayer(0).DataSlice(4).Border.Visible)
+        Dim visible As Menu.MenuItemCollection = f.mnuVSubChartVisible.MenuItems
+        Assert.Equal({"[ALL]", "[NONE]", "-"}.Concat(products), visible.Cast(Of MenuItem)().Select(Function(m) m.Text))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NoCategoryAndNoEmployeeUnbindsTheGridAndClearsTheChart()
+        Dim f As frmMain = Open()
+        Click(f.lstEmployee)
+        f.cboCategory.SelectedIndex = -1
+        Assert.Equal(0, CType(f.dg.DataSource, DataSet).Tables.Count)
+        Assert.Equal(0.0, f.GhChart1.DataLayer(0).DataSlice(0).Value)
+        Assert.False(f.GhChart1.DataLayer(0).DataSlice(0).Visible)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ACategoryAndNoEmployeeShowsTheProductsWithNoData()
+        Dim f As frmMain = Open()
+        Click(f.lstEmployee)
+        f.cboCategory.SelectedItem = "Produce"
+        Assert.Equal(0, CType(f.dg.DataSource, DataSet).Tables.Count)
+        Assert.Equal(4, f.GhChart1.NumberOfSlices)
+        Assert.Equal("Manjimup Dried Apples", f.GhChart1.Slice(0).Label.Text)
+        Assert.Equal(0.0, f.GhChart1.DataLayer(0).DataSlice(0).Value)
+        f.Close()
+    End Sub
+
+End Class
