@@ -162,7 +162,7 @@ Partial Public Class frmMain
                 g.FillRectangle(Owner.currentRowBackBrush(Employee), bounds)
                 RowFont = Owner.currentRowFont(Employee)
             End If
-            g.DrawString(CStr(GetColumnValueAtRow(source, rowNum)), RowFont, foreBrush, RectangleF.op_Implicit(bounds))
+            g.DrawString(CStr(GetColumnValueAtRow(source, rowNum)), RowFont, foreBrush, bounds)
         End Sub
     End Class
 

@@ -55,6 +55,18 @@ Public Class DataTests
             Assert.Equal(total, chart.DataLayer(2).DataSlice(k).Value, 6)
         Next
         Assert.Matches("^\$[0-9,]+\.[0-9]{2}$", CStr(rows.Rows(0)("Sale Amount")))
+        ' Each row is painted in its employee's layer colour, a quarter strong over the white grid.
+        Dim tint As Func(Of Byte, Integer) = Function(c) 255 + (c - 255) * 64 \ 255
+        Using shot As New Bitmap(f.dg.Width, f.dg.Height)
+            f.dg.DrawToBitmap(shot, New Rectangle(Point.Empty, shot.Size))
+            For r As Integer = 0 To rows.Rows.Count - 1
+                Dim layer As Color = chart.DataLayer(f.lstEmployee.Items.IndexOf(rows.Rows(r)("Name"))).DataSlice(0).Color
+                Dim cell As Rectangle = f.dg.GetCellBounds(r, 1)
+                Dim pixel As Color = shot.GetPixel(cell.Right - 3, cell.Top + 3)
+                Assert.InRange(CInt(pixel.R), tint(layer.R) - 2, tint(layer.R) + 2)
+                Assert.InRange(CInt(pixel.G), tint(layer.G) - 2, tint(layer.G) + 2)
+            Next
+        End Using
 
         Click(f.lstEmployee)
         Assert.False(chart.DataLayer(0).DataSlice(0).Visible)

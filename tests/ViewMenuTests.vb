@@ -148,16 +148,18 @@ Public Class ViewMenuTests
         EachSets(Function() chart.ShadowIntensity, {f.mnuVShadIntensity0, f.mnuVShadIntensity128, f.mnuVShadIntensity255}, 0, 128, 255)
     End Sub
 
+    ''' <summary>The Visible, Color, Opacity and Font items of the header or the footer.</summary>
+    Private Sub TextItems(ByVal text As ChartText, ByVal visible As MenuItem, ByVal color As MenuItem, ByVal opacities() As MenuItem, ByVal font As MenuItem)
+        Toggles(visible, Function() text.Visible)
+        Colours(f, color, Function() text.Color)
+        EachSets(Function() text.Opacity, opacities, 0, 128, 255)
+        Fonts(f, font, Function() text.Font)
+    End Sub
+
     <Fact>
     Public Sub HeaderAndFooterItemsSetThem()
-        Toggles(f.mnuVHeaderVisible, Function() chart.Header.Visible)
-        Colours(f, f.mnuVHeaderColor, Function() chart.Header.Color)
-        EachSets(Function() chart.Header.Opacity, {f.mnuVHeaderOpacity0, f.mnuVHeaderOpacity128, f.mnuVHeaderOpacity255}, 0, 128, 255)
-        Fonts(f, f.mnuVHeaderFont, Function() chart.Header.Font)
-        Toggles(f.mnuVFooterVisible, Function() chart.Footer.Visible)
-        Colours(f, f.mnuVFooterColor, Function() chart.Footer.Color)
-        EachSets(Function() chart.Footer.Opacity, {f.mnuVFooterOpacity0, f.mnuVFooterOpacity128, f.mnuVFooterOpacity255}, 0, 128, 255)
-        Fonts(f, f.mnuVFooterFont, Function() chart.Footer.Font)
+        TextItems(chart.Header, f.mnuVHeaderVisible, f.mnuVHeaderColor, {f.mnuVHeaderOpacity0, f.mnuVHeaderOpacity128, f.mnuVHeaderOpacity255}, f.mnuVHeaderFont)
+        TextItems(chart.Footer, f.mnuVFooterVisible, f.mnuVFooterColor, {f.mnuVFooterOpacity0, f.mnuVFooterOpacity128, f.mnuVFooterOpacity255}, f.mnuVFooterFont)
     End Sub
 
 End Class

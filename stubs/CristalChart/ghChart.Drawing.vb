@@ -62,7 +62,7 @@ Namespace CristalChart
 
         Private Function Pie(ByVal centre As PointF, ByVal radius As Single, ByVal start As Single, ByVal sweep As Single) As GraphicsPath
             Dim path As New GraphicsPath
-            If radius > 0 AndAlso sweep > 0 Then path.AddPie(Circle(centre, radius).X, Circle(centre, radius).Y, 2 * radius, 2 * radius, start, sweep)
+            If radius > 0 AndAlso sweep > 0 Then path.AddPie(centre.X - radius, centre.Y - radius, 2 * radius, 2 * radius, start, sweep)
             Return path
         End Function
 
@@ -323,7 +323,7 @@ Namespace CristalChart
             If AggChart.Visible Then
                 Dim parts() As GraphicsPath = AggPortions()
                 For l As Integer = 0 To parts.Length - 1
-                    FillPart(g, parts(l), m_Layers(l).Data(0).Color, AggChart.Gradient, Nothing)
+                    If parts(l).PointCount > 0 Then FillPart(g, parts(l), m_Layers(l).Data(0).Color, AggChart.Gradient, Nothing)
                 Next
             End If
 
