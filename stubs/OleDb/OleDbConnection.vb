@@ -20,11 +20,14 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(JetFormat))
+        End Sub
+
         Public Sub Open()
             Dim file As String = DataSource()
             Dim script As String = Path.ChangeExtension(file, ".sql")
             Dim create As Boolean = Not IO.File.Exists(file)
-            SqliteFunction.RegisterFunction(GetType(JetFormat))
             Connection = New SqliteConnection("Data Source=" & file)
             Connection.Open()
             If create Then
