@@ -98,7 +98,7 @@ Namespace CristalChart
     Public Class ChartLines
         Inherits Border
 
-        Private m_OnTop As Boolean = False
+        Private m_OnTop As Boolean
 
         Public Property OnTop As Boolean
             Get
@@ -118,8 +118,8 @@ Namespace CristalChart
 
         Private m_Value As Double = 500
         Private m_Mode As ghScaleModes = ghScaleModes.ghScaleValue
-        Private m_TopValue As Double = 0
-        Private m_Pct100Value As Double = 0
+        Private m_TopValue As Double
+        Private m_Pct100Value As Double
 
         Public Enum ghScaleModes
             ghScaleModeAuto
@@ -164,42 +164,12 @@ Namespace CristalChart
         End Property
     End Class
 
-    ''' <summary>A text of the chart: header, footer, scale text.</summary>
+    ''' <summary>A text of the chart in a colour: the header, the footer, the scale text.</summary>
     Public Class ChartText
-        Inherits ChartPart
+        Inherits ChartLabel
 
-        Private m_Visible As Boolean = True
-        Private m_Text As String = ""
-        Private m_Font As Font = New Font("Tahoma", 8)
         Private m_Color As Color = Color.Gray
         Private m_Opacity As Integer = 255
-
-        Public Property Visible As Boolean
-            Get
-                Return m_Visible
-            End Get
-            Set(ByVal value As Boolean)
-                Assign(m_Visible, value)
-            End Set
-        End Property
-
-        Public Property Text As String
-            Get
-                Return m_Text
-            End Get
-            Set(ByVal value As String)
-                Assign(m_Text, value)
-            End Set
-        End Property
-
-        Public Property Font As Font
-            Get
-                Return m_Font
-            End Get
-            Set(ByVal value As Font)
-                Assign(m_Font, value)
-            End Set
-        End Property
 
         Public Property Color As Color
             Get
@@ -224,7 +194,7 @@ Namespace CristalChart
     Public Class ScaleText
         Inherits ChartText
 
-        Private m_OnTop As Boolean = False
+        Private m_OnTop As Boolean
 
         Public Property OnTop As Boolean
             Get
@@ -295,9 +265,9 @@ Namespace CristalChart
         Inherits ChartPart
 
         Private m_StartColor As Color = Color.White
-        Private m_StartOpacity As Integer = 0
+        Private m_StartOpacity As Integer
         Private m_EndColor As Color = Color.Gray
-        Private m_EndOpacity As Integer = 0
+        Private m_EndOpacity As Integer
 
         Friend Function CreateBrush(ByVal bounds As RectangleF, ByVal angle As Single) As Drawing2D.LinearGradientBrush
             Return New Drawing2D.LinearGradientBrush(bounds, System.Drawing.Color.FromArgb(StartOpacity, StartColor), System.Drawing.Color.FromArgb(EndOpacity, EndColor), angle)
@@ -416,7 +386,7 @@ Namespace CristalChart
         Public ReadOnly Property Gradient As New Gradient
         Public ReadOnly Property Highlight As New LineAttributes
 
-        Private m_Visible As Boolean = False
+        Private m_Visible As Boolean
         Private m_Mode As ghAggChartModes = ghAggChartModes.All
         Private m_RaisedDepth As Integer = 15
         Private m_DepressedDepth As Integer = 30
@@ -475,10 +445,10 @@ Namespace CristalChart
     Public Class Slice
         Inherits ChartPart
 
-        Public ReadOnly Property Label As New SliceLabel
+        Public ReadOnly Property Label As New ChartLabel
 
         Private m_BackColor As Color = Color.White
-        Private m_BackOpacity As Integer = 0
+        Private m_BackOpacity As Integer
 
         Public Property BackColor As Color
             Get
@@ -499,13 +469,13 @@ Namespace CristalChart
         End Property
     End Class
 
-    ''' <summary>A slice's name, written outside the chart.</summary>
-    Public Class SliceLabel
+    ''' <summary>A text of the chart: a slice's or a layer's name, the header, the footer, the scale text.</summary>
+    Public Class ChartLabel
         Inherits ChartPart
 
         Private m_Visible As Boolean = True
         Private m_Text As String = ""
-        Private m_Font As Font = New Font("Arial", 5)
+        Private m_Font As Font = New Font("Arial", 8)
 
         Public Property Visible As Boolean
             Get
@@ -539,7 +509,7 @@ Namespace CristalChart
     Public Class SubChart
         Inherits ChartPart
 
-        Private m_Visible As Boolean = False
+        Private m_Visible As Boolean
 
         Friend Index As Integer
 
@@ -578,23 +548,11 @@ Namespace CristalChart
 
     ''' <summary>A layer's name, written at the tip of its data.</summary>
     Public Class LayerLabel
-        Inherits ChartPart
+        Inherits ChartLabel
 
-        Private m_Text As String = ""
-        Private m_Offset As Integer = 0
-        Private m_Font As Font = New Font("Arial", 8)
+        Private m_Offset As Integer
         Private m_BackColor As Color = Color.White
-        Private m_BackOpacity As Integer = 0
-        Private m_Visible As Boolean = True
-
-        Public Property Text As String
-            Get
-                Return m_Text
-            End Get
-            Set(ByVal value As String)
-                Assign(m_Text, value)
-            End Set
-        End Property
+        Private m_BackOpacity As Integer
 
         Public Property Offset As Integer
             Get
@@ -602,15 +560,6 @@ Namespace CristalChart
             End Get
             Set(ByVal value As Integer)
                 Assign(m_Offset, value)
-            End Set
-        End Property
-
-        Public Property Font As Font
-            Get
-                Return m_Font
-            End Get
-            Set(ByVal value As Font)
-                Assign(m_Font, value)
             End Set
         End Property
 
@@ -632,14 +581,6 @@ Namespace CristalChart
             End Set
         End Property
 
-        Public Property Visible As Boolean
-            Get
-                Return m_Visible
-            End Get
-            Set(ByVal value As Boolean)
-                Assign(m_Visible, value)
-            End Set
-        End Property
     End Class
 
     ''' <summary>One layer's value in one slice, drawn as a wedge.</summary>
@@ -649,8 +590,8 @@ Namespace CristalChart
         Public ReadOnly Property Gradient As New Gradient
         Public ReadOnly Property Border As New Border
 
-        Private m_Value As Double = 0
-        Private m_Visible As Boolean = False
+        Private m_Value As Double
+        Private m_Visible As Boolean
         Private m_Color As Color = Color.Gray
 
         Public Property Value As Double

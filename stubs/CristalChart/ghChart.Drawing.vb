@@ -142,7 +142,7 @@ Namespace CristalChart
         End Function
 
         Private Function SliceLabelBounds(ByVal g As Graphics, ByVal SlcIndex As Integer) As RectangleF
-            Dim l As SliceLabel = m_Slices(SlcIndex).Label
+            Dim l As ChartLabel = m_Slices(SlcIndex).Label
             Dim size As SizeF = g.MeasureString(l.Text, l.Font)
             Dim p As PointF = PointAt(StartAngle(SlcIndex) + SweepAngle / 2, m_Radius + 8)
             Return New RectangleF(p.X - size.Width / 2, p.Y - size.Height / 2, size.Width, size.Height)
@@ -338,7 +338,7 @@ Namespace CristalChart
                 End If
             Next
             For k As Integer = 0 To m_Slices.Count - 1
-                Dim label As SliceLabel = m_Slices(k).Label
+                Dim label As ChartLabel = m_Slices(k).Label
                 If label.Visible AndAlso label.Text <> "" Then
                     Using fore As New SolidBrush(ForeColor)
                         g.DrawString(label.Text, label.Font, fore, SliceLabelBounds(g, k).Location)
