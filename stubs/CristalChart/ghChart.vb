@@ -88,19 +88,21 @@ Namespace CristalChart
 
         Public Sub New()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
-            For Each p As PropertyInfo In GetType(ghChart).GetProperties(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                If GetType(ChartPart).IsAssignableFrom(p.PropertyType) AndAlso p.GetIndexParameters().Length = 0 Then Adopt(CType(p.GetValue(Me, Nothing), ChartPart))
-            Next
+            AdoptParts(Me)
         End Sub
 
         ''' <summary>Ties an option object, and those it holds, to this chart.</summary>
         Private Function Adopt(Of T As ChartPart)(ByVal part As T) As T
             part.Owner = Me
-            For Each p As PropertyInfo In part.GetType().GetProperties()
-                If GetType(ChartPart).IsAssignableFrom(p.PropertyType) AndAlso p.GetIndexParameters().Length = 0 Then Adopt(CType(p.GetValue(part, Nothing), ChartPart))
-            Next
+            AdoptParts(part)
             Return part
         End Function
+
+        Private Sub AdoptParts(ByVal holder As Object)
+            For Each p As PropertyInfo In Settings(holder)
+                If GetType(ChartPart).IsAssignableFrom(p.PropertyType) Then Adopt(CType(p.GetValue(holder, Nothing), ChartPart))
+            Next
+        End Sub
 
         Private Sub Assign(Of T)(ByRef field As T, ByVal value As T)
             field = value
