@@ -7,12 +7,11 @@ Partial Public Class frmMain
     Private Sub SetDataLayerColors()
         Dim LayerColors() As Color = {Color.Red, Color.RoyalBlue, Color.LimeGreen, Color.Orange, Color.MediumOrchid, _
             Color.Teal, Color.Goldenrod, Color.HotPink, Color.SaddleBrown}
-        Dim i, k As Integer
+        Dim i As Integer
         For i = 0 To GhChart1.NumberOfDataLayers - 1
-            For k = 0 To GhChart1.NumberOfSlices - 1
-                GhChart1.DataLayer(i).DataSlice(k).Color = LayerColors(i Mod LayerColors.Length)
-            Next
+            GhChart1.DataLayer(i).DataSlice(0).Color = LayerColors(i Mod LayerColors.Length)
         Next
+        ResetDataLayerColors()
     End Sub
 
     Private Sub ResetDataLayerColors()
