@@ -40,6 +40,11 @@ Public Class DataTests
         Return CType(f.dg.DataSource, DataSet).Tables("Northwind Sales")
     End Function
 
+    ''' <summary>What the grid's rows say an employee sold of a product.</summary>
+    Private Shared Function Total(ByVal rows As DataTable, ByVal name As String, ByVal product As String) As Double
+        Return rows.Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("Name")) = name AndAlso CStr(r("Product")) = product).Sum(Function(r) CDbl(CStr(r("Sale Amount")).Replace("$", "")))
+    End Function
+
     <Fact>
     Public Sub SelectingEmployeesShowsTheirLayersAndListsTheirSales()
         Dim f As frmMain = Open()
@@ -51,8 +56,7 @@ Public Class DataTests
         Assert.Equal({"Nancy Davolio", "Steven Buchanan"}, rows.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Name"))).Distinct().OrderBy(Function(n) n))
         For k As Integer = 0 To chart.NumberOfSlices - 1
             Dim product As String = chart.Slice(k).Label.Text
-            Dim total As Double = rows.Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("Name")) = "Nancy Davolio" AndAlso CStr(r("Product")) = product).Sum(Function(r) CDbl(CStr(r("Sale Amount")).Replace("$", "")))
-            Assert.Equal(total, chart.DataLayer(2).DataSlice(k).Value, 6)
+            Assert.Equal(Total(rows, "Nancy Davolio", product), chart.DataLayer(2).DataSlice(k).Value, 6)
         Next
         Assert.Matches("^\$[0-9,]+\.[0-9]{2}$", CStr(rows.Rows(0)("Sale Amount")))
         ' Each row is painted in its employee's layer colour, a quarter strong over the white grid.
@@ -71,6 +75,30 @@ Public Class DataTests
         Click(f.lstEmployee)
         Assert.False(chart.DataLayer(0).DataSlice(0).Visible)
         Assert.False(chart.DataLayer(2).DataSlice(0).Visible)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeWithNoSalesInTheCategoryHasAnEmptyLayerBeforeOrAfterOneWithSales()
+        Dim f As frmMain = Open()
+        Dim chart As CristalChart.ghChart = f.GhChart1
+        Dim check As Action(Of Integer, Integer) =
+            Sub(seller, idle)
+                Dim rows As DataTable = Sales(f)
+                Dim name As String = CStr(f.lstEmployee.Items(seller))
+                Assert.NotEmpty(rows.Rows)
+                Assert.All(rows.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(name, r("Name")))
+                For k As Integer = 0 To chart.NumberOfSlices - 1
+                    Assert.Equal(Total(rows, name, chart.Slice(k).Label.Text), chart.DataLayer(seller).DataSlice(k).Value, 6)
+                    Assert.Equal(0.0, chart.DataLayer(idle).DataSlice(k).Value)
+                Next
+            End Sub
+        ' Michael Suyama (8) sold no Beverages; Steven Buchanan (0) sold no Condiments.
+        Click(f.lstEmployee, 0, 8)
+        check(0, 8)
+        Click(f.lstEmployee, 0, 1)
+        f.cboCategory.SelectedItem = "Condiments"
+        check(1, 0)
         f.Close()
     End Sub
 

@@ -1,6 +1,7 @@
 ' Stand-in for the Jet OLE DB provider's command, reader and adapter (System.Data.OleDb), compiled
 ' into the program in their place. They run the given Jet SQL on SQLite: & joins strings, Format
-' is JetFormat, and ? parameters are bound by position, their names ignored, as OLE DB does.
+' is JetFormat, ? parameters are bound by position, their names ignored, as OLE DB does, and a
+' filled table's columns have the same types with or without rows, as in Jet.
 Imports System.Text
 Imports Mono.Data.Sqlite
 
@@ -78,8 +79,15 @@ Namespace Global.System.Data.OleDb
 
         Public Function Fill(ByVal table As DataTable) As Integer
             Using adapter As New SqliteDataAdapter(SelectCommand.ToSqlite())
-                Return adapter.Fill(table)
+                Fill = adapter.Fill(table)
             End Using
+            ' SQLite types a computed column by its first value, so with no rows it is Object. The
+            ' program's computed columns are built with & and Format, which give text in Jet.
+            If table.Rows.Count = 0 Then
+                For Each column As DataColumn In table.Columns
+                    If column.DataType Is GetType(Object) Then column.DataType = GetType(String)
+                Next
+            End If
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
