@@ -9,6 +9,15 @@ Public Class ChartTests
         Return Enumerable.Range(1, f.GhChart1.NumberOfSlices - 1).OrderByDescending(Function(k) layer.DataSlice(k).Value).First()
     End Function
 
+    ''' <summary>
+    ''' Another slice where the first employee sold: his layer's label lies over BestSlice's sub
+    ''' chart, whatever the size of the machine's font, and not over this one's.
+    ''' </summary>
+    Private Shared Function OtherSlice(ByVal f As frmMain) As Integer
+        Dim layer As CristalChart.DataLayer = f.GhChart1.DataLayer(0)
+        Return Enumerable.Range(0, f.GhChart1.NumberOfSlices).First(Function(k) k <> BestSlice(f) AndAlso layer.DataSlice(k).Value > 0)
+    End Function
+
     Private Shared Function Money(ByVal value As Double) As String
         Return "$" & Format(value, "###,###,###.#0")
     End Function
@@ -34,9 +43,10 @@ Public Class ChartTests
         Assert.Equal(Money(total), f.lblVal.Text)
 
         f.mnuVSubChartVisible.MenuItems(0).PerformClick()
-        Hover(f, k, 0.87)
+        Dim other As Integer = OtherSlice(f)
+        Hover(f, other, 0.87)
         Assert.Equal("100.00%", f.lblPct.Text)
-        Assert.Equal(Money(value), f.lblVal.Text)
+        Assert.Equal(Money(chart.DataLayer(0).DataSlice(other).Value), f.lblVal.Text)
         Hover(f, k, 0.5)
         Assert.Equal("N/A", f.lblPct.Text)
         f.Close()
