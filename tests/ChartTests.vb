@@ -15,7 +15,8 @@ Public Class ChartTests
     ''' </summary>
     Private Shared Function OtherSlice(ByVal f As frmMain) As Integer
         Dim layer As CristalChart.DataLayer = f.GhChart1.DataLayer(0)
-        Return Enumerable.Range(0, f.GhChart1.NumberOfSlices).First(Function(k) k <> BestSlice(f) AndAlso layer.DataSlice(k).Value > 0)
+        Dim best As Integer = BestSlice(f)
+        Return Enumerable.Range(0, f.GhChart1.NumberOfSlices).First(Function(k) k <> best AndAlso layer.DataSlice(k).Value > 0)
     End Function
 
     Private Shared Function Money(ByVal value As Double) As String
