@@ -501,18 +501,21 @@ Partial Public Class frmMain
         End If
         ' The item text is used to determine how much space the
         ' item will need.
-        Dim txt As String = cboCategory.SelectedIndex.ToString
+        Dim txt As String = cboCategory.Items(e.Index).ToString
         ' Use MeasureString to see how much space the item needs.
         Dim item_size As SizeF = e.Graphics.MeasureString( _
             txt, cboCategory.Font)
         ' Apply the height.
-        cboCategory.ItemHeight = CInt(item_size.Height * 1.1)
+        e.ItemHeight = CInt(item_size.Height * 1.1)
     End Sub
 
     Private Sub cboCategory_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles cboCategory.DrawItem
         ' A failure while painting shows the exception text instead of ending the program from
         ' inside the paint event.
         Try
+            ' Index -1 is raised for the edit portion with no item selected, which has no layer or
+            ' category to take colours from.
+            If e.Index < 0 Then Exit Sub
             Dim CustomBrushArea As System.Drawing.Rectangle
             Dim CustomBrush As System.Drawing.Drawing2D.LinearGradientBrush
             Dim GradBoxBrush As System.Drawing.SolidBrush

@@ -36,7 +36,7 @@ Partial Public Class frmMain
         stWidth = e.Graphics.MeasureString(Me.lstEmployee.SelectedIndex.ToString(), lstEmployee.Font)
         stHeight = stWidth.Height
         ' Sets the row height to 10% above the font's line height, e.g. 13 → CInt(14.3) = 14.
-        lstEmployee.ItemHeight = CInt(stHeight * 1.1)
+        e.ItemHeight = CInt(stHeight * 1.1)
     End Sub
 
     Private Sub lstEmployee_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lstEmployee.DrawItem

@@ -115,6 +115,11 @@ Public Class DataTests
         Assert.True(chart.DataLayer(0).DataSlice(4).Border.Visible)
         Dim visible As Menu.MenuItemCollection = f.mnuVSubChartVisible.MenuItems
         Assert.Equal({"[ALL]", "[NONE]", "-"}.Concat(products), visible.Cast(Of MenuItem)().Select(Function(m) m.Text))
+        ' The box draws its edit portion with index -1 when no item is selected: no message.
+        Using g As Graphics = f.cboCategory.CreateGraphics()
+            Dim blank As New DrawItemEventArgs(g, f.cboCategory.Font, f.cboCategory.ClientRectangle, -1, DrawItemState.None)
+            Assert.Empty(Answering(Sub() Raise(f.cboCategory, "OnDrawItem", blank)))
+        End Using
         f.Close()
     End Sub
 

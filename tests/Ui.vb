@@ -39,7 +39,7 @@ Public Module Ui
 
     ''' <summary>Calls a control's own handler of a user's input, as Windows Forms does.</summary>
     Public Sub Raise(ByVal c As Control, ByVal handler As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
+        c.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
     End Sub
 
     Public Sub Click(ByVal list As ListBox, ByVal ParamArray selected() As Integer)
