@@ -55,8 +55,9 @@ Partial Public Class frmMain
         ' it back from Tag after loading to restore the combo box, so both handlers must agree on
         ' what Tag holds.
         GhChart1.Tag = Me.cboCategory.SelectedItem
-        saveDlg.ShowDialog()
-        ' An empty file name ends the handler before the cursor or the chart is touched.
+        ' A cancelled dialog or an empty file name ends the handler before the cursor or the chart
+        ' is touched. The dialog keeps the last file name, so only its result tells a cancel.
+        If saveDlg.ShowDialog() <> DialogResult.OK Then Exit Sub
         If Len(saveDlg.FileName) = 0 Then Exit Sub
 
         Me.Cursor = Cursors.WaitCursor
@@ -72,9 +73,9 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub mnuFLoad_Click(ByVal sender As Object, 
                                ByVal e As System.EventArgs) Handles mnuFLoad.Click
-        openDlg.ShowDialog()
-        ' The empty-name check comes before ClearChartData, so leaving without a name keeps the
-        ' current chart and selection as they are.
+        ' The result and empty-name checks come before ClearChartData, so a cancel or leaving
+        ' without a name keeps the current chart and selection as they are.
+        If openDlg.ShowDialog() <> DialogResult.OK Then Exit Sub
         If Len(openDlg.FileName) = 0 Then Exit Sub
 
         Me.Cursor = Cursors.WaitCursor
@@ -88,6 +89,9 @@ Partial Public Class frmMain
         ' This scan runs after LoadChart because only then do NumberOfSlices and the slice
         ' visibility reflect the file just read.
         For lEmployee = 0 To Me.lstEmployee.Items.Count - 1
+            ' The item takes the loaded layer's name first, so the filters below query the
+            ' employee of that layer, whatever order the file was saved in.
+            Me.lstEmployee.Items(lEmployee) = GhChart1.DataLayer(lEmployee).Label.Text
             ' Each flag starts False, and a layer counts as visible as soon as any one of its
             ' slices is visible.
             m_DataLayerVisible(lEmployee) = False

@@ -4,11 +4,14 @@ Imports ghChart_Sample
 ''' <summary>Jobs 6 to 8: File > Save Chart to XML, Load Chart from XML and Exit.</summary>
 Public Class FileTests
 
+    ''' <summary>Clicks the file dialog's Open or Save button (and the messages' OK).</summary>
+    Private Shared ReadOnly OK As Action(Of Form) = Sub(d) CType(d.AcceptButton, Button).PerformClick()
+
     ''' <summary>Saves the chart through File > Save: the file dialog and the save events' two messages.</summary>
     Private Shared Function Save(ByVal f As frmMain) As String
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".xml")
         f.saveDlg.FileName = file
-        Assert.Equal(3, Answering(AddressOf f.mnuFSave.PerformClick).Count)
+        Assert.Equal(3, Answering(AddressOf f.mnuFSave.PerformClick, OK).Count)
         Return file
     End Function
 
@@ -17,7 +20,11 @@ Public Class FileTests
         Dim f As frmMain = Open()
         f.cboCategory.SelectedItem = "Confections"
         Dim doc As New XmlDocument
-        doc.Load(Save(f))
+        Dim file As String = Save(f)
+        ' Cancelling the next save leaves the file as it was, although the dialog keeps its name.
+        f.cboCategory.SelectedItem = "Produce"
+        Assert.Single(Answering(AddressOf f.mnuFSave.PerformClick))
+        doc.Load(file)
         Dim root As XmlElement = doc.DocumentElement
         Assert.Equal("Confections", root.GetAttribute("Tag"))
         Assert.Equal("4", root.GetAttribute("NumberOfSlices"))
@@ -42,7 +49,12 @@ Public Class FileTests
         f.cboCategory.SelectedItem = "Beverages"
         Click(f.lstEmployee, 0)
         f.mnuVBaseOpacity255.PerformClick()
-        Assert.Equal(3, Answering(AddressOf f.mnuFLoad.PerformClick).Count)
+        ' A cancelled load keeps the chart and the selection as they are.
+        Assert.Single(Answering(AddressOf f.mnuFLoad.PerformClick))
+        Assert.Equal("Beverages", f.cboCategory.SelectedItem)
+        Assert.Equal({0}, f.lstEmployee.SelectedIndices.Cast(Of Integer)())
+        Assert.Equal(255, f.GhChart1.Base.Opacity)
+        Assert.Equal(3, Answering(AddressOf f.mnuFLoad.PerformClick, OK).Count)
 
         Assert.Equal("Seafood", f.cboCategory.SelectedItem)
         Assert.Equal({1, 3}, f.lstEmployee.SelectedIndices.Cast(Of Integer)())
@@ -50,6 +62,16 @@ Public Class FileTests
         Assert.Equal(5, f.GhChart1.NumberOfSlices)
         Assert.Equal(saved, f.GhChart1.DataLayer(3).DataSlice(2).Value)
         Assert.False(f.GhChart1.DataLayer(0).DataSlice(2).Visible)
+
+        ' A file saved after a layer move loads each layer's own sales into a list in another order.
+        f.mnuTMoveBack.PerformClick()
+        Dim layer0 As String = f.GhChart1.DataLayer(0).Label.Text
+        Dim sales() As Double = Enumerable.Range(0, 5).Select(Function(k) f.GhChart1.DataLayer(0).DataSlice(k).Value).ToArray()
+        f.openDlg.FileName = Save(f)
+        f.mnuTMoveFront.PerformClick()
+        Answering(AddressOf f.mnuFLoad.PerformClick, OK)
+        Assert.Equal(layer0, f.lstEmployee.Items(0))
+        Assert.Equal(sales, Enumerable.Range(0, 5).Select(Function(k) f.GhChart1.DataLayer(0).DataSlice(k).Value))
         f.Close()
     End Sub
 
