@@ -66,12 +66,13 @@ Public Class FileTests
         ' A file saved after a layer move loads each layer's own sales into a list in another order.
         f.mnuTMoveBack.PerformClick()
         Dim layer0 As String = f.GhChart1.DataLayer(0).Label.Text
-        Dim sales() As Double = Enumerable.Range(0, 5).Select(Function(k) f.GhChart1.DataLayer(0).DataSlice(k).Value).ToArray()
+        Dim layer0Sales As Func(Of Double()) = Function() Enumerable.Range(0, 5).Select(Function(k) f.GhChart1.DataLayer(0).DataSlice(k).Value).ToArray()
+        Dim sales() As Double = layer0Sales()
         f.openDlg.FileName = Save(f)
         f.mnuTMoveFront.PerformClick()
         Answering(AddressOf f.mnuFLoad.PerformClick, OK)
         Assert.Equal(layer0, f.lstEmployee.Items(0))
-        Assert.Equal(sales, Enumerable.Range(0, 5).Select(Function(k) f.GhChart1.DataLayer(0).DataSlice(k).Value))
+        Assert.Equal(sales, layer0Sales())
         f.Close()
     End Sub
 
