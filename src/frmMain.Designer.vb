@@ -1,6 +1,8 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
+#Region " Menu Item Declarations "
+
     Friend WithEvents mnuVAggHighlightStyleDash As System.Windows.Forms.MenuItem
     Friend WithEvents mnuVAggHighlightWidth As System.Windows.Forms.MenuItem
     Friend WithEvents mnuVAggHighlightWidth1 As System.Windows.Forms.MenuItem
@@ -48,4 +50,7 @@ Partial Public Class frmMain
     Friend WithEvents mnuVSubChartGradientStartOpacity As System.Windows.Forms.MenuItem
     Friend WithEvents mnuVSubChartGradientStartOpacity0 As System.Windows.Forms.MenuItem
     Friend WithEvents mnuVSubChartGradientStartOpacity128 As System.Windows.Forms.MenuItem
+
+#End Region
+
 End Class

@@ -1,5 +1,10 @@
+Option Strict Off
+Option Explicit On
+
 Imports System.Drawing.Drawing2D
 Imports CristalChart
+Imports ghChart
+Imports gh = ghChart
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports system.Data.oledb
+Imports System.Data.OleDb
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
