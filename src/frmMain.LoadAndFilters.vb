@@ -3,8 +3,7 @@ Option Explicit On
 
 Imports System.Drawing.Drawing2D
 Imports CristalChart
-Imports ghChart
-Imports gh = ghChart
+Imports gh = CristalChart.ghChart
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
