@@ -316,9 +316,7 @@ Partial Public Class frmMain
         End If
         ' A single data element has no percentage to show here. Only its value is displayed.
         lblPct.Text = "N/A"
-        ' CType to CristalChart.Data exposes Value. It throws InvalidCastException if the slice is
-        ' of another type.
-        lblVal.Text = "$" & Format(CType(GhChart1.DataLayer(LyrIndex).DataSlice(SlcIndex), CristalChart.Data).Value, "###,###,###.#0")
+        lblVal.Text = "$" & Format(GhChart1.DataLayer(LyrIndex).DataSlice(SlcIndex).Value, "###,###,###.#0")
     End Sub
 
     Private Sub GhChart1_ghDataMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs, ByVal LyrIndex As Integer, ByVal SlcIndex As Integer) Handles GhChart1.ghDataMouseLeave
@@ -356,10 +354,7 @@ Partial Public Class frmMain
 
     Private Sub GhChart1_ghSliceLabelMouseEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs, ByVal SlcIndex As Integer) Handles GhChart1.ghSliceLabelMouseEnter
         If Not IsNothing(frmE) Then
-            ' Repeats the outer Nothing check, so it has no further effect.
-            If Not IsNothing(frmE) Then
-                frmE.lstEvents.Items.Insert(0, "Slice Label MouseEnter: Slice " & CStr(SlcIndex))
-            End If
+            frmE.lstEvents.Items.Insert(0, "Slice Label MouseEnter: Slice " & CStr(SlcIndex))
         End If
     End Sub
 
@@ -550,7 +545,7 @@ Partial Public Class frmMain
                 ' swatch shows both the layer's gradient style and its category colour.
                 GradBoxBrush = New SolidBrush(Color.FromArgb(128, CatColors(.Index).R, CatColors(.Index).G, CatColors(.Index).B))
                 BoxBrush = New SolidBrush(cboCategory.BackColor)
-                FontBrush = New SolidBrush(Color.FromArgb(255, 0, 0, 0))
+                FontBrush = New SolidBrush(Color.Black)
 
                 ' The swatch is 45 px wide. The text starts at Left + 50, leaving a 5 px gap.
                 CustomBrushArea = New Rectangle(.Bounds.Left, .Bounds.Top, 45, .Bounds.Height)
