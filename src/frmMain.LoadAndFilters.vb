@@ -33,14 +33,12 @@ Partial Public Class frmMain
     Private Sub lstEmployee_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles lstEmployee.MeasureItem
         ' No item to measure, so no height is set.
         If e.Index < 0 Then Exit Sub
-        Dim stWidth As SizeF
-        Dim stHeight As Single
+        Dim stSize As SizeF
         ' Only the height of the measured text is used, so the string itself does not matter; it
         ' just gives the font's line height.
-        stWidth = e.Graphics.MeasureString(Me.lstEmployee.SelectedIndex.ToString(), lstEmployee.Font)
-        stHeight = stWidth.Height
+        stSize = e.Graphics.MeasureString(Me.lstEmployee.SelectedIndex.ToString(), lstEmployee.Font)
         ' Sets the row height to 10% above the font's line height, e.g. 13 → CInt(14.3) = 14.
-        e.ItemHeight = CInt(stHeight * 1.1)
+        e.ItemHeight = CInt(stSize.Height * 1.1)
     End Sub
 
     Private Sub lstEmployee_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lstEmployee.DrawItem
@@ -49,12 +47,11 @@ Partial Public Class frmMain
             If e.Index = -1 Then Exit Sub
 
             Dim tmpSliceBrush As SolidBrush
-            Dim tmpScaleBrush As SolidBrush
+            Dim tmpBackBrush As SolidBrush
             Dim pGradientStartPoint As PointF
             Dim pGradientEndPoint As PointF
             Dim rdot As Rectangle
-            Dim rtext As Rectangle
-            Dim DisabledBrush As SolidBrush
+            Dim UnselectedBrush As SolidBrush
             Dim SelectedBrush As SolidBrush
 
             pGradientStartPoint.X = e.Bounds.Left + 22
@@ -71,19 +68,18 @@ Partial Public Class frmMain
             GhChart1.DataLayer(e.Index).DataSlice(0).Gradient.EndColor.G, GhChart1.DataLayer(e.Index).DataSlice(0).Gradient.EndColor.B))
 
             tmpSliceBrush = New SolidBrush(Color.FromArgb(128, GhChart1.DataLayer(e.Index).DataSlice(0).Color.R, GhChart1.DataLayer(e.Index).DataSlice(0).Color.G, GhChart1.DataLayer(e.Index).DataSlice(0).Color.B))
-            tmpScaleBrush = New SolidBrush(lstEmployee.BackColor)
-            DisabledBrush = New SolidBrush(Color.FromArgb(255, 0, 0, 0))
+            tmpBackBrush = New SolidBrush(lstEmployee.BackColor)
+            UnselectedBrush = New SolidBrush(Color.Black)
             SelectedBrush = New SolidBrush(Color.White)
 
             ' The left 45 pixels hold the colour swatch. Text starts at 50, leaving a 5-pixel gap.
             rdot = New Rectangle(e.Bounds.Left, e.Bounds.Top, 45, e.Bounds.Height)
-            rtext = New Rectangle(e.Bounds.Left + 45, e.Bounds.Top, e.Bounds.Width - 45, e.Bounds.Height)
 
             e.DrawBackground()
 
             ' Paint order matters. The opaque list background goes first, then the
             ' half-transparent gradient and slice colour, which blend over it.
-            e.Graphics.FillRectangle(tmpScaleBrush, rdot)
+            e.Graphics.FillRectangle(tmpBackBrush, rdot)
             e.Graphics.FillRectangle(tmpGradientBrush, rdot)
             e.Graphics.FillRectangle(tmpSliceBrush, rdot)
 
@@ -92,14 +88,14 @@ Partial Public Class frmMain
             If lstEmployee.SelectedIndices.Contains(e.Index) Then
                 e.Graphics.DrawString(lstEmployee.Items(e.Index), Me.lstEmployee.Font, SelectedBrush, e.Bounds.Left + 50, e.Bounds.Top)
             Else
-                e.Graphics.DrawString(lstEmployee.Items(e.Index), Me.lstEmployee.Font, DisabledBrush, e.Bounds.Left + 50, e.Bounds.Top)
+                e.Graphics.DrawString(lstEmployee.Items(e.Index), Me.lstEmployee.Font, UnselectedBrush, e.Bounds.Left + 50, e.Bounds.Top)
             End If
 
-            tmpScaleBrush.Dispose()
+            tmpBackBrush.Dispose()
             tmpSliceBrush.Dispose()
             tmpGradientBrush.Dispose()
 
-            DisabledBrush.Dispose()
+            UnselectedBrush.Dispose()
             SelectedBrush.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -567,31 +563,28 @@ Partial Public Class frmMain
         ' Upper bound NumberOfSlices + 2 gives three fixed entries ([ALL], [NONE], the separator)
         ' plus one per slice.
         ReDim m_SliceMenuItem(GhChart1.NumberOfSlices + 2)
-        With mnuMain
-            ' The submenu is found by fixed positions. It is rebuilt only when that item reads
-            ' "Visible", otherwise nothing changes.
-            If .MenuItems.Item(1).MenuItems.Item(12).MenuItems.Item(0).Text = "Visible" Then
-                ' Cleared first so repeated calls do not stack duplicate entries.
-                .MenuItems.Item(1).MenuItems.Item(12).MenuItems.Item(0).MenuItems.Clear()
-                m_SliceMenuItem(0) = New MenuItem("[ALL]", AddressOf SubChartVisibleClickHandler)
-                .MenuItems.Item(1).MenuItems.Item(12).MenuItems.Item(0).MenuItems.Add(m_SliceMenuItem(0))
-                m_SliceMenuItem(1) = New MenuItem("[NONE]", AddressOf SubChartVisibleClickHandler)
-                .MenuItems.Item(1).MenuItems.Item(12).MenuItems.Item(0).MenuItems.Add(m_SliceMenuItem(1))
-                m_SliceMenuItem(2) = New MenuItem("-")
-                .MenuItems.Item(1).MenuItems.Item(12).MenuItems.Item(0).MenuItems.Add(m_SliceMenuItem(2))
-                Dim i As Integer
-                For i = 0 To GhChart1.NumberOfSlices - 1
-                    If Len(GhChart1.Slice(i).Label.Text) <> 0 Then
-                        m_SliceMenuItem(i + 3) = New MenuItem(GhChart1.Slice(i).Label.Text, AddressOf SubChartVisibleClickHandler)
-                    Else
-                        ' A slice with an empty label still gets an entry, named by its index.
-                        m_SliceMenuItem(i + 3) = New MenuItem("Slice " & i, AddressOf SubChartVisibleClickHandler)
-                    End If
+        ' The submenu is rebuilt only when it reads "Visible", otherwise nothing changes.
+        If mnuVSubChartVisible.Text = "Visible" Then
+            ' Cleared first so repeated calls do not stack duplicate entries.
+            mnuVSubChartVisible.MenuItems.Clear()
+            m_SliceMenuItem(0) = New MenuItem("[ALL]", AddressOf SubChartVisibleClickHandler)
+            mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(0))
+            m_SliceMenuItem(1) = New MenuItem("[NONE]", AddressOf SubChartVisibleClickHandler)
+            mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(1))
+            m_SliceMenuItem(2) = New MenuItem("-")
+            mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(2))
+            Dim i As Integer
+            For i = 0 To GhChart1.NumberOfSlices - 1
+                If Len(GhChart1.Slice(i).Label.Text) <> 0 Then
+                    m_SliceMenuItem(i + 3) = New MenuItem(GhChart1.Slice(i).Label.Text, AddressOf SubChartVisibleClickHandler)
+                Else
+                    ' A slice with an empty label still gets an entry, named by its index.
+                    m_SliceMenuItem(i + 3) = New MenuItem("Slice " & i, AddressOf SubChartVisibleClickHandler)
+                End If
 
-                    .MenuItems.Item(1).MenuItems.Item(12).MenuItems.Item(0).MenuItems.Add(m_SliceMenuItem(i + 3))
-                Next
-            End If
-        End With
+                mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(i + 3))
+            Next
+        End If
     End Sub
 
 End Class
