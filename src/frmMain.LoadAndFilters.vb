@@ -563,28 +563,25 @@ Partial Public Class frmMain
         ' Upper bound NumberOfSlices + 2 gives three fixed entries ([ALL], [NONE], the separator)
         ' plus one per slice.
         ReDim m_SliceMenuItem(GhChart1.NumberOfSlices + 2)
-        ' The submenu is rebuilt only when it reads "Visible", otherwise nothing changes.
-        If mnuVSubChartVisible.Text = "Visible" Then
-            ' Cleared first so repeated calls do not stack duplicate entries.
-            mnuVSubChartVisible.MenuItems.Clear()
-            m_SliceMenuItem(0) = New MenuItem("[ALL]", AddressOf SubChartVisibleClickHandler)
-            mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(0))
-            m_SliceMenuItem(1) = New MenuItem("[NONE]", AddressOf SubChartVisibleClickHandler)
-            mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(1))
-            m_SliceMenuItem(2) = New MenuItem("-")
-            mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(2))
-            Dim i As Integer
-            For i = 0 To GhChart1.NumberOfSlices - 1
-                If Len(GhChart1.Slice(i).Label.Text) <> 0 Then
-                    m_SliceMenuItem(i + 3) = New MenuItem(GhChart1.Slice(i).Label.Text, AddressOf SubChartVisibleClickHandler)
-                Else
-                    ' A slice with an empty label still gets an entry, named by its index.
-                    m_SliceMenuItem(i + 3) = New MenuItem("Slice " & i, AddressOf SubChartVisibleClickHandler)
-                End If
+        ' Cleared first so repeated calls do not stack duplicate entries.
+        mnuVSubChartVisible.MenuItems.Clear()
+        m_SliceMenuItem(0) = New MenuItem("[ALL]", AddressOf SubChartVisibleClickHandler)
+        mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(0))
+        m_SliceMenuItem(1) = New MenuItem("[NONE]", AddressOf SubChartVisibleClickHandler)
+        mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(1))
+        m_SliceMenuItem(2) = New MenuItem("-")
+        mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(2))
+        Dim i As Integer
+        For i = 0 To GhChart1.NumberOfSlices - 1
+            If Len(GhChart1.Slice(i).Label.Text) <> 0 Then
+                m_SliceMenuItem(i + 3) = New MenuItem(GhChart1.Slice(i).Label.Text, AddressOf SubChartVisibleClickHandler)
+            Else
+                ' A slice with an empty label still gets an entry, named by its index.
+                m_SliceMenuItem(i + 3) = New MenuItem("Slice " & i, AddressOf SubChartVisibleClickHandler)
+            End If
 
-                mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(i + 3))
-            Next
-        End If
+            mnuVSubChartVisible.MenuItems.Add(m_SliceMenuItem(i + 3))
+        Next
     End Sub
 
 End Class
